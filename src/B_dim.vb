@@ -39,4 +39,15 @@ Module B_dim
     Public RWCycles As Integer = 500 '500
     Public RWSave As Integer = 0 '0
     Public DGVn As Integer
+
+    Public ReadData(212, 11) As Byte
+    Public CopyReadData(212, 11) As Byte
+    Public WriteBuf(212, 11) As Byte
+    Public ComD(212) As Byte
+    Public DAT1(1000) As String
+    Public RWCount As Integer
+    Public MsgKey, FormMsgBoxbuttoncode, FormMsgBoxStyle As Integer
+    Public PassWordFlag, MIMACLEAR As Boolean
+    Public LangFlag As Boolean
+    Public LSid As Integer
 End Module

@@ -18,7 +18,7 @@ Module DDGV
                 End If
                 For j = 3 To .DGV.Columns.Count - 1
                     .DGV(j, I).Value = ""
-                    .DGV(j, I).ReadOnly = True
+                    .DGV(j, I).ReadOnly = False
                 Next
                 For II = 4 To 11
                     ReadData(I * 2 + 7, II) = &HFF

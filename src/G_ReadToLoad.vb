@@ -22,6 +22,7 @@ Module G_ReadToLoad
 
         Forminit = True
         With A
+            .ComboBox14.Items.Clear()
 
             For i = 0 To A.DGV.Rows.Count - 1
 
@@ -93,8 +94,16 @@ Module G_ReadToLoad
                     .DGV.Item(4, i).Value = .DGV.Item(2, i).Value
                 End If
 
-                ' Empty channels get no tone, flag or gray read-only styling.
-                If .DGV.Item(2, i).Value = Nothing Then GoTo Def
+                ' Empty channels show empty, with no gray read-only styling, and take a new frequency.
+                If .DGV.Item(2, i).Value = Nothing Then
+                    For J = 3 To Lie - 1
+                        .DGV.Item(J, i).Value = ""
+                        .DGV.Item(J, i).Style.BackColor = Color.Empty
+                    Next
+                    .DGV.Item(2, i).ReadOnly = False
+                    .DGV.Item(2, i).Style.BackColor = Color.Empty
+                    GoTo Def
+                End If
 
                 If iCTCSS Then
 

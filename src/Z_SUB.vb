@@ -45,4 +45,23 @@ Module Z_SUB
         Array_string = Trim(Array_string)
     End Function
 
+    ''' <summary>
+    ''' Shows AFmsg modally, W by H, with the title, the text and only its OK button. Style is kept
+    ''' in FormMsgBoxStyle for AFmsg's keys.
+    ''' </summary>
+    Public Sub FormMsgBox(ByVal Title As String, ByVal Style As Integer, ByVal Text As String, ByVal W As Integer, ByVal H As Integer)
+        FormMsgBoxStyle = Style
+        With AFmsg
+            .Text = Title
+            .Label1.Text = Text
+            .Size = New Size(W, H)
+            .Label1.Width = W - 30
+            .Button1.Location = New Point((W - .Button1.Width) \ 2, H - 85)
+            .BNyes.Visible = False : .BNno.Visible = False : .BNcancel.Visible = False
+            .BNcancel4.Visible = False : .BNReTry.Visible = False
+            .Button1.Visible = True
+            .ShowDialog()
+        End With
+    End Sub
+
 End Module

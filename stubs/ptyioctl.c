@@ -1,0 +1,31 @@
+/* Stand-in helper, not part of the program: an LD_PRELOAD library that lets Mono's SerialPort
+ * open a pseudo-terminal. Every ioctl passes through; the modem-line requests that a
+ * pseudo-terminal refuses with ENOTTY (TIOCMGET, TIOCMSET, TIOCMBIS, TIOCMBIC) succeed instead,
+ * TIOCMGET answering with no lines set. */
+#define _GNU_SOURCE
+#include <dlfcn.h>
+#include <errno.h>
+#include <stdarg.h>
+#include <sys/ioctl.h>
+
+int ioctl(int fd, unsigned long request, ...)
+{
+    static int (*real_ioctl)(int, unsigned long, void *);
+    va_list ap;
+    void *arg;
+    int r;
+
+    va_start(ap, request);
+    arg = va_arg(ap, void *);
+    va_end(ap);
+    if (!real_ioctl)
+        real_ioctl = (int (*)(int, unsigned long, void *))dlsym(RTLD_NEXT, "ioctl");
+    r = real_ioctl(fd, request, arg);
+    if (r < 0 && errno == ENOTTY &&
+        (request == TIOCMGET || request == TIOCMSET || request == TIOCMBIS || request == TIOCMBIC)) {
+        if (request == TIOCMGET)
+            *(int *)arg = 0;
+        return 0;
+    }
+    return r;
+}
