@@ -6,6 +6,7 @@ Public Class EditTests
     Sub Edits_LandInReadData()
         Run(Sub()
                 With Forms.A
+                    Assert.False(.DGV.Item(3, 0).ReadOnly Or .DGV.Item(10, 0).ReadOnly)
                     .DGV.Item(3, 0).Value = "D023N"
                     .DGV.Item(10, 0).Value = "ON"
                     .ComboBox2.SelectedIndex = 8
