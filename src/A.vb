@@ -98,6 +98,7 @@ Public Class A
     End Sub
 
     Private Sub MenuSave_Click(sender As Object, e As EventArgs) Handles MenuSave.Click
+        DGV.EndEdit()
         Dim D As New SaveFileDialog With {.Filter = "*.dat|*.dat"}
         If DatDialog(D) Then File_Save(D.FileName)
     End Sub
@@ -121,6 +122,7 @@ Public Class A
     End Sub
 
     Private Sub MenuWrite_Click(sender As Object, e As EventArgs) Handles MenuWrite.Click
+        DGV.EndEdit()
         ReadOrWrite = "Write"
         AFRW.ShowDialog()
     End Sub

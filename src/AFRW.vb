@@ -6,5 +6,6 @@ Public Class AFRW
         Button1.Enabled = False
         PG.Value = 0
         Read_Comport(ReadOrWrite = "Read")
+        Button1.Enabled = True
     End Sub
 End Class

@@ -82,6 +82,26 @@ Public Class EditTests
     End Sub
 
     <Fact>
+    Sub SaveAndWrite_EndTheGridsOpenEdit()
+        Run(Sub()
+                With Forms.A
+                    .DGV.CurrentCell = .DGV.Item(9, 1)
+                    .DGV.BeginEdit(True)
+                    CType(.DGV.EditingControl, ComboBox).SelectedIndex = 0
+                    .MenuSave.PerformClick()
+                    Assert.Equal(2, ReadData(10, 8))
+
+                    .DGV.Item(2, 2).Value = Nothing
+                    .DGV.CurrentCell = .DGV.Item(2, 2)
+                    .DGV.BeginEdit(True)
+                    .DGV.EditingControl.Text = "445.5"
+                    .MenuWrite.PerformClick()
+                    Assert.Equal("44550000", FreqSS(11, 4))
+                End With
+            End Sub)
+    End Sub
+
+    <Fact>
     Sub New_EmptiesEveryChannel_AndSetsTheDefaults()
         Run(Sub()
                 Forms.A.ComboBox2.SelectedIndex = 0

@@ -72,4 +72,16 @@ Public Class RadioTests
                 End Try
             End Sub)
     End Sub
+
+    <Fact>
+    Sub Start_WithNoPortFile_OpensThePortDialog_AndCanBePressedAgain()
+        Run(Sub()
+                ReadOrWrite = "Read"
+                Forms.AFRW.Show()
+                Forms.AFRW.Button1.PerformClick()
+                Assert.Equal({"Acom"}, Shown)
+                Assert.True(Forms.AFRW.Button1.Enabled)
+                Forms.AFRW.Close()
+            End Sub)
+    End Sub
 End Class

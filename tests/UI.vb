@@ -3,8 +3,8 @@ Imports System.Threading
 
 ''' <summary>
 ''' Runs each test's work on one STA thread that holds the program's forms, as its UI thread does,
-''' with the main window shown and DataLoad.dat loaded again. Message boxes are closed as they
-''' show, and their texts kept in Shown.
+''' with the main window shown and DataLoad.dat loaded again. Message boxes, file dialogs and a modal
+''' AFRW are closed as they show, and the message texts kept in Shown.
 ''' </summary>
 Module UI
     Public Shown As New List(Of String)
@@ -65,6 +65,8 @@ Module UI
                 F.Close()
             ElseIf F.GetType().Name = "MessageBoxForm" Then
                 Shown.Add("MessageBox")
+                F.Close()
+            ElseIf F.GetType().Name = "DialogForm" OrElse TypeOf F Is AFRW AndAlso F.Modal Then
                 F.Close()
             End If
         Next
