@@ -75,7 +75,8 @@ Module UI
     ''' <summary>
     ''' Links the file COM3 beside the program to a pseudo-terminal, and starts the radio stand-in
     ''' on its other end with a copy of DataLoad.dat changed by Lines (line number, new line),
-    ''' unless Lines is Nothing. Returns the image file; Stop_Radio ends both.
+    ''' unless Lines is Nothing. Returns the image file; Stop_Radio ends both, the stand-in first,
+    ''' which otherwise fails, and may exit before it is killed, once socat closes its end.
     ''' </summary>
     Private Procs As New List(Of Process)
     Function Start_Radio(ByVal Lines As Dictionary(Of Integer, String)) As String
@@ -99,6 +100,7 @@ Module UI
     End Function
 
     Sub Stop_Radio()
+        Procs.Reverse()
         For Each P In Procs
             P.Kill()
             P.WaitForExit()
