@@ -33,7 +33,7 @@ Module B_dim
     Public RDPV As Integer = 1984
     Public Const RDP As Integer = 125       'RDP 1984
 
-    Public Debug As Boolean = True
+    Public Debug As Boolean = False
 
     Public RWLatency As Integer = 20 '20
     Public RWCycles As Integer = 500 '500

@@ -160,7 +160,7 @@ Module C_Setting
         SetLang(4) = "ReadWriteLatency = " & RWLatency
         SetLang(5) = "ReadWriteSave = " & RWSave
         SetLang(15) = "Path = " & PathLoad
-        If FileLong < 1 Then FileLong = 15
+        If FileLong < 16 Then FileLong = 16
         For I = 0 To FileLong - 1
             FS.WriteLine(SetLang(I))
             FS.Flush()
@@ -200,10 +200,10 @@ Module C_Setting
         Dim I As Integer
         I = Nothing
         For I = 0 To PathLong
-            ' Spaces are removed before matching, so "Path = C:\x" becomes "Path=C:\x" and the
-            ' value is taken from character 6 on.
+            ' Spaces are removed only for matching, so "Path = C:\x" matches; the value is what
+            ' follows "=", trimmed, with the spaces inside it kept.
             If Mid(Replace(SetL0ng(I), " ", ""), 1, 4).ToLower = "path" Then
-                PathLoad = Mid(Replace(SetL0ng(I), " ", ""), 6, Len(Replace(SetL0ng(I), " ", "")) - 5)
+                PathLoad = Trim(Mid(SetL0ng(I), InStr(SetL0ng(I), "=") + 1))
                 Exit For
             End If
         Next

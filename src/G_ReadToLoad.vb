@@ -56,7 +56,8 @@ Module G_ReadToLoad
                         Else
                             For J = 0 To Com1Max - 1
                                 .ComboBox1.SelectedIndex = J
-                                If RXFQMin < Val(F2ss) / 100000.0# < RXFQMax Then
+                                If RXFQMin < ifq And ifq < RXFQMax Then
+                                    Exit For
                                 End If
                             Next J
                         End If
@@ -82,10 +83,10 @@ Module G_ReadToLoad
                             A.DGV.Item(2, i).Value = ""
                             ' If the hex value cannot be converted, those stored bytes become 255
                             ' and the rest of the row is skipped.
-                            ReadData(If2, 11) = 255
-                            ReadData(If2, 8) = 255
-                            ReadData(If2, 9) = 255
-                            ReadData(If2, 10) = 255
+                            ReadData(If2, 7) = 255
+                            ReadData(If2, 4) = 255
+                            ReadData(If2, 5) = 255
+                            ReadData(If2, 6) = 255
                             GoTo Def
                         End Try
 
@@ -197,13 +198,13 @@ Def:
             Dim TXFQ As Byte
 
             TXFQ = ReadData(125, 10)
-            ' Values above 15 are stored as 255 and the first list entry is shown. Otherwise the
-            ' entry equal to the stored value + 1 is selected; for example, stored 3 selects
+            ' Values above 15 are stored as 255 and the first list entry, if any, is shown. Otherwise
+            ' the entry equal to the stored value + 1 is selected; for example, stored 3 selects
             ' channel "4". If that channel is empty, nothing matches and the selection is left
             ' unchanged.
             If TXFQ > 15 Then
                 ReadData(125, 10) = 255
-                .ComboBox14.SelectedIndex = 0
+                If .ComboBox14.Items.Count > 0 Then .ComboBox14.SelectedIndex = 0
 
             Else
                 For i = 0 To .ComboBox14.Items.Count - 1

@@ -1,6 +1,7 @@
 Module H_SendStart
     Public Function SendStart1() As Boolean
 
+        PassWordFlag = False
         Try
             ' The three commands must succeed in order. The first failure stops the sequence and
             ' returns Runcode unchanged.

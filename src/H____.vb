@@ -69,7 +69,7 @@ Portopen:
             Case False
                 If Runcode Then
                     '认证失败
-                    MsgBox(LangStr(1422), MsgBoxStyle.YesNo Or MsgBoxStyle.AbortRetryIgnore)
+                    MsgBox(LangStr(1422))
                 Else
                     FormMsgBox(ProgName, 2, LangStr(1417), 300, 160)
                 End If
@@ -148,6 +148,7 @@ Portopen:
             End Select
         Catch ex As Exception
             FormMsgBox(ProgName, 2, LangStr(1431), 300, 160)
+            A.SerialPort1.Close()
             GoTo errEXC
         End Try
 

@@ -29,7 +29,7 @@ Module Module1_ZFile
             ' Drops the trailing Nothing entry from the count.
             N = N - 1
         Catch ex As Exception
-
+            Return False
         End Try
         Return True
     End Function
@@ -43,7 +43,7 @@ Module Module1_ZFile
             GoTo FF1
         End If
         ' The first line must be the bracketed header name. Case is ignored.
-        If DAT(0).ToUpper <> ("[" & DatFirstName & "]").ToUpper Then
+        If UCase(DAT(0)) <> ("[" & DatFirstName & "]").ToUpper Then
             Runss = LangStr(1219)
             GoTo FF1
         End If

@@ -63,7 +63,7 @@ Module SC__Send
         End If
         ' With an empty Checkss any outcome short of timeout succeeds, even an empty reply.
         If Checkss = "" Then Runcode = True : Return True
-        If RRn < RN Then Return False
+        If RRn < RN Then GoTo SC_1
         ' Checkss is compared as hex text, uppercase pairs separated by spaces.
         If Mid(RRss, 1, Checkss.Length) = Checkss Then Runcode = True : Return True
         serialPort = Nothing

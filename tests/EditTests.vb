@@ -105,6 +105,8 @@ Public Class EditTests
     Sub New_EmptiesEveryChannel_AndSetsTheDefaults()
         Run(Sub()
                 Forms.A.ComboBox2.SelectedIndex = 0
+                ' A power-on channel byte above 15, as a blank radio holds, with no channel left.
+                ReadData(125, 10) = &HFF
                 Forms.A.MenuNew.PerformClick()
                 For i = 0 To 15
                     Assert.Equal("FFFFFFFF", FreqSS(2 * i + 7, 4))

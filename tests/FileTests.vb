@@ -24,14 +24,56 @@ Public Class FileTests
     End Sub
 
     <Fact>
-    Sub Open_RefusesAnotherHeader_AndKeepsReadData()
+    Sub Open_RefusesAnotherHeaderAnEmptyOrAnOverlongFile_AndKeepsReadData()
         Run(Sub()
                 Dim F As String = Path.Combine(Path.GetTempPath(), "analog1-other.dat")
-                File.WriteAllLines(F, {"[OTHER]", "57 00 10 08 00 00 00 00 00 00 00 00"})
+                Dim Row As String = "57 00 10 08 00 00 00 00 00 00 00 00"
                 Dim Before = CType(ReadData.Clone(), Byte(,))
-                Assert.False(File_Open(F))
-                Assert.Equal(Before, ReadData)
-                Assert.Equal({LangStr(1219)}, Shown)
+                For Each T In {({"[OTHER]", Row}, 1219), (New String() {}, 1219), ({"[" & DatFirstName & "]"}.Concat(Enumerable.Repeat(Row, 2000)).ToArray(), 1220)}
+                    File.WriteAllLines(F, T.Item1)
+                    Shown.Clear()
+                    Assert.False(File_Open(F))
+                    Assert.Equal(Before, ReadData)
+                    Assert.Equal({LangStr(T.Item2)}, Shown)
+                Next
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub TheLastFolder_IsKeptWithItsSpaces_InLRTlogAndSettingIni()
+        Run(Sub()
+                Dim Ini() As String = File.ReadAllLines(SettingPath)
+                Try
+                    PathLoad = "/tmp/a b" : LOADPATHL1()
+                    PathLoad = "" : LOADPATHL()
+                    Assert.Equal("/tmp/a b", PathLoad)
+                    ' Setting.ini's Path line, the 16th, is written also when no Setting.ini was loaded.
+                    FileLong = 0 : Setting_Resave()
+                    Assert.Equal("Path = /tmp/a b", File.ReadAllLines(SettingPath)(15))
+                Finally
+                    File.WriteAllLines(SettingPath, Ini)
+                    SettingINI_set()
+                    File.Delete(Path.Combine(Application.StartupPath, "LRT.log"))
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub Load_SelectsTheBandThatHoldsAChannel()
+        Run(Sub()
+                With Forms.A.ComboBox1
+                    Try
+                        SetRXFQ_Get("[136-174MHz]", 1)
+                        SetRXFQ_Get("[200-260MHz]", 2)
+                        .SelectedIndex = 2
+                        ' The last channel on 150.000 MHz: 8 BCD digits, low byte first.
+                        ReadData(37, 4) = 0 : ReadData(37, 5) = 0 : ReadData(37, 6) = 0 : ReadData(37, 7) = &H15
+                        ReadToLoad()
+                        Assert.Equal(1, .SelectedIndex)
+                    Finally
+                        Forms.A.Dispose()
+                    End Try
+                End With
             End Sub)
     End Sub
 End Class

@@ -74,6 +74,28 @@ Public Class RadioTests
     End Sub
 
     <Fact>
+    Sub Read_WhenTheRadioFallsSilentAfterTheHandshake_Says1417()
+        Run(Sub()
+                Dim Radio As New IO.Ports.SerialPort(Application.StartupPath & "/radio.pty")
+                Try
+                    Start_Radio(Nothing)
+                    Radio.Open()
+                    Threading.Tasks.Task.Run(Sub()
+                                                 Radio.Read(New Byte(7) {}, 0, 8)
+                                                 Radio.Write({6}, 0, 1)
+                                             End Sub)
+                    ' As an earlier read leaves it; this read must not pass on it.
+                    PassWordFlag = True
+                    Read_Comport(True)
+                    Assert.Equal({LangStr(1417)}, Shown)
+                Finally
+                    Radio.Close()
+                    Stop_Radio()
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
     Sub Start_WithNoPortFile_OpensThePortDialog_AndCanBePressedAgain()
         Run(Sub()
                 ReadOrWrite = "Read"
