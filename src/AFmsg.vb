@@ -53,7 +53,7 @@ Public Class AFmsg
 
     End Sub
 
-    Private Sub BNyes4_Click(sender As Object, e As EventArgs) Handles BNReTry.Click
+    Private Sub BNReTry_Click(sender As Object, e As EventArgs) Handles BNReTry.Click
         FormMsgBoxbuttoncode = 5
         MsgKey = 5
         Me.Close()

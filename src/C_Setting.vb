@@ -5,7 +5,7 @@ Module C_Setting
     Public AllKey As String
     Public HANDSRT As String
     Dim SetLang(1000) As String
-    Dim SetL0ng(100) As String
+    Dim PathLines(100) As String
     Public FREQSELECT(100) As String
     Public SetRXFQMax(100) As Double
     Public SetRXFQMin(100) As Double
@@ -186,11 +186,11 @@ Module C_Setting
             F = New StreamReader(INICFG)
             LX = 0
             Do
-                SetL0ng(LX) = F.ReadLine()
+                PathLines(LX) = F.ReadLine()
                 LX += 1
                 ' The count includes the final Nothing read, so a three-line file gives PathLong
                 ' 4. A missing file leaves it at 0.
-                If SetL0ng(LX - 1) Is Nothing Then Exit Do
+                If PathLines(LX - 1) Is Nothing Then Exit Do
             Loop
             F.Close()
             PathLong = LX
@@ -202,8 +202,8 @@ Module C_Setting
         For I = 0 To PathLong
             ' Spaces are removed only for matching, so "Path = C:\x" matches; the value is what
             ' follows "=", trimmed, with the spaces inside it kept.
-            If Mid(Replace(SetL0ng(I), " ", ""), 1, 4).ToLower = "path" Then
-                PathLoad = Trim(Mid(SetL0ng(I), InStr(SetL0ng(I), "=") + 1))
+            If Mid(Replace(PathLines(I), " ", ""), 1, 4).ToLower = "path" Then
+                PathLoad = Trim(Mid(PathLines(I), InStr(PathLines(I), "=") + 1))
                 Exit For
             End If
         Next

@@ -1,5 +1,5 @@
 Module H_ReadFQData
-    Public Function ReadFQData(ByVal A As Integer, ByVal B As Integer) As Boolean
+    Public Function ReadFQData(ByVal L1 As Integer, ByVal L2 As Integer) As Boolean
         Dim BUF(3) As Byte
         Dim RRR(0) As Byte
         If Not SCsend1(TX6, 1, RWLatency, RWCycles, 1, "06") Then
@@ -9,7 +9,7 @@ Module H_ReadFQData
         End If
 REand:
 
-        AFRW.PG.Maximum = B - A + 1 - 48
+        AFRW.PG.Maximum = L2 - L1 + 1 - 48
         Dim L As Integer
         Dim i As Integer
         Dim J As Integer

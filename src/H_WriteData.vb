@@ -1,14 +1,14 @@
 Module H_WriteData
 
 
-    Public Function WriteData(ByVal A As Integer, ByVal B As Integer) As Boolean
+    Public Function WriteData(ByVal L1 As Integer, ByVal L2 As Integer) As Boolean
         Dim BUF(11) As Byte, i, J As Integer
         Dim L As Integer
 
         WRITEMIMA()
 
         '写数据  
-        AFRW.PG.Maximum = B - A + 1 - 48
+        AFRW.PG.Maximum = L2 - L1 + 1 - 48
         L = 0
         If Not SCsend1(TX6, 1, RWLatency, RWCycles, 1, "06") Then
             Runss = "命令失败 " & RRss
@@ -19,7 +19,7 @@ Module H_WriteData
         BUF(0) = &H57
         BUF(3) = &H8
 
-        For i = A To B
+        For i = L1 To L2
 
             If i > 72 And i < 121 Then
 

@@ -67,15 +67,15 @@ FF1:
     End Function
     Public Sub FormDataLoad()
         Dim i As Integer
-        Dim URL As String
+        Dim FileName As String
         Dim j As Integer
         Dim str2 As String
-        URL = Application.StartupPath & "\DataLoad.dat"
+        FileName = Application.StartupPath & "\DataLoad.dat"
         Dim N, N1 As Integer
         Dim LOADSTRss As String
 
         Try
-            Dim Fs As New IO.StreamReader(URL)
+            Dim Fs As New IO.StreamReader(FileName)
             i = 0
             Do
                 StrRead(i) = Fs.ReadLine()

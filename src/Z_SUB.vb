@@ -36,11 +36,11 @@ Module Z_SUB
     ''' <summary>
     ''' Covers p1 to p2 inclusive, separated by spaces, e.g. {2, &amp;H52} gives "02 52".
     ''' </summary>
-    Function Array_string(ByVal A() As Byte, ByVal p1 As Integer, ByVal p2 As Integer) As String
+    Function Array_string(ByVal b() As Byte, ByVal p1 As Integer, ByVal p2 As Integer) As String
         Dim i As Integer
         Array_string = ""
         For i = p1 To p2
-            Array_string = Array_string & " " & HEXss(A(i))
+            Array_string = Array_string & " " & HEXss(b(i))
         Next
         Array_string = Trim(Array_string)
     End Function
