@@ -11,7 +11,7 @@ Public Class AFmsg
     Private Sub AFmsg_Activated(sender As Object, e As EventArgs) Handles Me.Activated
     End Sub
     Private Sub AFmsg_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
-        Dim bRet As Boolean = Label1.Focus()
+        Label1.Focus()
     End Sub
 
     '-------------------------------------------------------------

@@ -19,11 +19,9 @@ Module C_Setting
     ''' holds, from 0 through FileLong.
     ''' </summary>
     Sub SettingINI_set()
-        Dim BB As Boolean
         Try
-            BB = DAT_Load(SettingPath, SetLang, FileLong, True, False)
+            DAT_Load(SettingPath, SetLang, FileLong, True, False)
         Catch ex As Exception
-            BB = False
         End Try
 
         For I = 0 To FileLong
@@ -76,7 +74,6 @@ Module C_Setting
                         ' DatFirstName1 "[ABC]"; without both brackets the default name stays.
                         If B1 > 0 And EE > 0 Then
 
-                            Dim NameModel As String = Mid(ST1, B1 + 1, EE - B1 - 1).ToUpper
                             DatFirstName = Mid(ST1, B1 + 1, EE - B1 - 1).ToUpper
                             DatFirstName1 = "[" + DatFirstName + "]"
                             Forminit = True
@@ -198,7 +195,6 @@ Module C_Setting
             PathLong = LX
         End Try
         Dim I As Integer
-        I = Nothing
         For I = 0 To PathLong
             ' Spaces are removed only for matching, so "Path = C:\x" matches; the value is what
             ' follows "=", trimmed, with the spaces inside it kept.

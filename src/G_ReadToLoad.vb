@@ -12,8 +12,7 @@ Module G_ReadToLoad
         Dim i As Integer
         Dim If2, If4 As Integer
         Dim F2ss, F4ss As String
-        Dim Count, Lie As Integer
-        Dim I2, I3 As Integer
+        Dim Lie As Integer
         Dim iCTCSS As Byte
         Dim ifq As Single
         Dim J As Integer
@@ -30,8 +29,6 @@ Module G_ReadToLoad
                 ' and 10, and so on.
                 If2 = 2 * i + 7
                 If4 = If2 + 1
-                I2 = 2 * (i + 1) + 5
-                I3 = I2 + 1
                 ' Both frequencies come from row If2: bytes 4-7 for column 2 and bytes 8-11 for
                 ' column 4.
                 F2ss = FreqSS(If2, 4)
@@ -231,9 +228,7 @@ Def:
             fs = NUMtoHEX(ReadData(L, P + 3)) & NUMtoHEX(ReadData(L, P + 2)) & NUMtoHEX(ReadData(L, P + 1)) & NUMtoHEX(ReadData(L, P))
 
         Catch ex As Exception
-            GoTo Def
         End Try
-Def:
 
         Return fs
     End Function

@@ -9,12 +9,10 @@ Module H_Connect
 
         For i = 0 To 7
 
-TXxs:
             ' The handshake frame is the first 8 bytes of row 1 of WriteBuf.
             TX1(i) = WriteBuf(1, i)
 
         Next
-JSS:
         If Not SCsend1(TX1, 8, RWLatency, RWCycles, 1, "06") Then
             SC.Runss = "握手命令失败 <" & RRss
             GoTo Def

@@ -1,20 +1,16 @@
 Module H_ReadFQData
     Public Function ReadFQData(ByVal L1 As Integer, ByVal L2 As Integer) As Boolean
-        Dim BUF(3) As Byte
-        Dim RRR(0) As Byte
         If Not SCsend1(TX6, 1, RWLatency, RWCycles, 1, "06") Then
             Runss = "命令失败 " & RRss
             GoTo errEXC
 
         End If
-REand:
 
         AFRW.PG.Maximum = L2 - L1 + 1 - 48
         Dim L As Integer
         Dim i As Integer
         Dim J As Integer
 
-jj:
         ' Only rows 5-72 and 121-130 are read, matching the rows that are written. The progress
         ' maximum is the same 78.
         For i = 5 To 72
@@ -36,7 +32,6 @@ jj:
             AFRW.PG.Value += 1
         Next
 
-ANDD:
         For i = 121 To 130
             L = (i - 5) * 8
             TX52(1) = L \ 256

@@ -3,17 +3,12 @@ Option Explicit On
 
 Module H_读写频
     ''' <summary>
-    ''' RorW True reads from the radio and False writes to it. FF is True, so Case FF is the read
-    ''' branch.
+    ''' RorW True reads from the radio and False writes to it.
     ''' </summary>
     Public Sub Read_Comport(ByVal RorW As Boolean)
 
-        Dim X As Boolean
-
         Dim portOpened As Boolean
         portOpened = False
-
-        Dim FF As Boolean = True
 
         ' The saved port is tried first. Other ports are scanned only if the handshake on it
         ' fails.
@@ -64,7 +59,7 @@ Portopen:
         ' Only a matching password continues. A mismatch reports the problem, closes the port and
         ' returns.
         Select Case PassWordFlag
-            Case FF
+            Case True
 
             Case False
                 If Runcode Then
@@ -88,7 +83,6 @@ Portopen:
                 '写数据
 
                 Case False
-                    Dim i As Integer
                     ' Bit 4 of byte 4 in row 125 is cleared before every write.
                     ReadData(125, 4) = ReadData(125, 4) And &HEF
                     If WriteData(5, 130) Then
@@ -104,7 +98,7 @@ Portopen:
                     End If
                     AFRW.Close()
                     '读数据
-                Case FF
+                Case True
 
                     If ReadFQData(5, 130) Then
                         Dim i As Integer

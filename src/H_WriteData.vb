@@ -52,7 +52,6 @@ sendding:
         ' The result of the closing command is not checked.
         SCsend1(TX62, 1, RWLatency, RWCycles, 1, "")
 
-Def:
         If RWSave Then RWTime_Resave()
 
         RWCount = 0

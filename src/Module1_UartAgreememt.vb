@@ -82,7 +82,7 @@ Module Module1_UartAgreememt
         ' Slots 5 to 203 hold read commands "52 hi lo 08" stepping 8 addresses. For example, i =
         ' 1584 gives "52 06 30 08" in slot 203.
         For i = 0 To 1584 Step 8
-            ss = "52 " & HEXss(CType(i \ 256, Byte)) & Space(1) & HEXss(CType(i Mod 256, Byte)) & Space(1) & "08"
+            ss = "52 " & HEXss(i \ 256) & Space(1) & HEXss(i Mod 256) & Space(1) & "08"
             P = i \ (8) + 5
             StrData(P, ss)
         Next
@@ -116,7 +116,7 @@ Module Module1_UartAgreememt
                     If Len(ss) = 2 Then
                         ReadBuftemp = Val("&H" + ss)
                         P1 = P1 + 1
-                        WriteBuf(P, P1) = CType(ReadBuftemp, Byte)
+                        WriteBuf(P, P1) = ReadBuftemp
                     Else
                         ' A lone token that is not two characters long exits without setting
                         ' ComD(P).
@@ -126,12 +126,12 @@ Module Module1_UartAgreememt
                     s1 = Mid(ss, 1, 2)
                     ReadBuftemp = Val("&H" + s1)
                     P1 = P1 + 1
-                    WriteBuf(P, P1) = CType(ReadBuftemp, Byte)
+                    WriteBuf(P, P1) = ReadBuftemp
                     ss = Trim(Mid(ss, ii + 1, Len(ss) - ii))
             End Select
 
         Loop Until ii = 0
-        ComD(P) = CType(P1, Byte)
+        ComD(P) = P1
     End Sub
 
 End Module

@@ -19,10 +19,6 @@ Module Module1_ZFile
             Do
                 Tnow9 = My.Computer.Clock.TickCount
                 D(N) = Fs.ReadLine()
-                Try
-
-                Catch ex As Exception
-                End Try
                 N += 1
             Loop Until D(N - 1) Is Nothing
             Fs.Close()
@@ -35,7 +31,6 @@ Module Module1_ZFile
     End Function
     Public Function File_Open(ByVal FileName As String) As Boolean
         Dim i, j As Integer
-        Dim temp(1000) As String
         Dim str1 As String
         Runcode = DAT_Load(FileName, DAT, DATn, False, False)
         If Runcode = False Then
@@ -69,9 +64,8 @@ FF1:
         Dim i As Integer
         Dim FileName As String
         Dim j As Integer
-        Dim str2 As String
         FileName = Application.StartupPath & "\DataLoad.dat"
-        Dim N, N1 As Integer
+        Dim N As Integer
         Dim LOADSTRss As String
 
         Try

@@ -66,7 +66,6 @@ Module SC__Send
         If RRn < RN Then GoTo SC_1
         ' Checkss is compared as hex text, uppercase pairs separated by spaces.
         If Mid(RRss, 1, Checkss.Length) = Checkss Then Runcode = True : Return True
-        serialPort = Nothing
 SC_1:
         Runcode = False : Return False
     End Function

@@ -17,7 +17,6 @@ Module Uart
             Return True
         Catch ex As Exception
         End Try
-        serialPort = Nothing
         Return False
     End Function
 
@@ -33,7 +32,6 @@ Module Uart
         Catch ex As Exception
             Return False
         End Try
-        serialPort = Nothing
         Return True
     End Function
 
