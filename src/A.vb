@@ -23,16 +23,16 @@ Public Class A
             CheckBox1.CheckedChanged, CheckBox2.CheckedChanged, CheckBox4.CheckedChanged
         If Forminit Then Exit Sub
         Select Case sender.Name
-            Case "ComboBox2" : ReadData(125, 5) = ComboBox2.SelectedIndex
-            Case "ComboBox10" : ReadData(125, 6) = ComboBox10.SelectedIndex
-            Case "ComboBox3" : ReadData(125, 7) = ComboBox3.SelectedIndex
-            Case "ComboBox4" : ReadData(125, 8) = ComboBox4.SelectedIndex
-            Case "ComboBox14" : ReadData(125, 10) = Val(ComboBox14.Text) - 1
-            Case "ComboBox5" : ReadData(125, 11) = ComboBox5.SelectedIndex
+            Case "ComboBox2" : ReadData(RDP, 5) = ComboBox2.SelectedIndex
+            Case "ComboBox10" : ReadData(RDP, 6) = ComboBox10.SelectedIndex
+            Case "ComboBox3" : ReadData(RDP, 7) = ComboBox3.SelectedIndex
+            Case "ComboBox4" : ReadData(RDP, 8) = ComboBox4.SelectedIndex
+            Case "ComboBox14" : ReadData(RDP, 10) = Val(ComboBox14.Text) - 1
+            Case "ComboBox5" : ReadData(RDP, 11) = ComboBox5.SelectedIndex
             Case "ComboBox13" : ReadData(126, 4) = ComboBox13.SelectedIndex
             Case "CheckBox4" : ReadData(126, 9) = (ReadData(126, 9) And &HFE) Or (CheckBox4.Checked And 1)
             Case Else
-                ReadData(125, 4) = (ReadData(125, 4) And &H90) Or (CheckBox2.Checked And 1) Or (CheckBox1.Checked And 2) Or
+                ReadData(RDP, 4) = (ReadData(RDP, 4) And &H90) Or (CheckBox2.Checked And 1) Or (CheckBox1.Checked And 2) Or
                     ComboBox8.SelectedIndex * 4 Or ComboBox15.SelectedIndex * 32 Or ComboBox7.SelectedIndex * 64
         End Select
     End Sub
@@ -42,7 +42,7 @@ Public Class A
     ''' </summary>
     Private Sub DGV_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles DGV.CellValueChanged
         If Forminit Or e.RowIndex < 0 Then Exit Sub
-        Dim R1 As Integer = 2 * e.RowIndex + 7, R2 As Integer = R1 + 1, J As Integer
+        Dim R1 As Integer = 2 * e.RowIndex + CH1p, R2 As Integer = R1 + 1, J As Integer
         Dim V As String = "" & DGV.Item(e.ColumnIndex, e.RowIndex).Value
         Select Case e.ColumnIndex
             Case 2

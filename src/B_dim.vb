@@ -17,7 +17,7 @@ Module B_dim
     ''' CHMax is a variable, so the active channel count can differ from CHMax0; FormLoad sizes the
     ''' grid from CHMax.
     ''' </summary>
-    Public CHMax As Integer = 16
+    Public CHMax As Integer = CHMax0
     Public Const CHMax0 As Integer = 16
     Public Const CH1p As Integer = 7    'register start addr
 

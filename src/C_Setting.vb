@@ -87,7 +87,7 @@ Module C_Setting
                         Try
                             CHMax = Val(ST1)
                         Catch ex As Exception
-                            CHMax = 16
+                            CHMax = CHMax0
                         End Try
                     Case "saveencrypt"
 

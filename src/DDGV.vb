@@ -21,7 +21,7 @@ Module DDGV
                     .DGV(j, I).ReadOnly = False
                 Next
                 For II = 4 To 11
-                    ReadData(I * 2 + 7, II) = &HFF
+                    ReadData(I * 2 + CH1p, II) = &HFF
                 Next
             Next
             Forminit = False

@@ -27,7 +27,7 @@ Module G_ReadToLoad
 
                 ' Each channel uses two ReadData rows. Row 0 uses rows 7 and 8, row 1 uses rows 9
                 ' and 10, and so on.
-                If2 = 2 * i + 7
+                If2 = 2 * i + CH1p
                 If4 = If2 + 1
                 ' Both frequencies come from row If2: bytes 4-7 for column 2 and bytes 8-11 for
                 ' column 4.
@@ -147,32 +147,32 @@ Def:
 
             ' ReadDataCheckB writes 0 back into ReadData when a value is out of range, so a later
             ' write sends the corrected byte.
-            .ComboBox2.SelectedIndex = ReadDataCheckB(125, 5, 9)
-            .ComboBox3.SelectedIndex = ReadDataCheckB(125, 7, 10)
+            .ComboBox2.SelectedIndex = ReadDataCheckB(RDP, 5, 9)
+            .ComboBox3.SelectedIndex = ReadDataCheckB(RDP, 7, 10)
             Try
                 ' Bits 2-3 give an index from 0 to 3. If the combo cannot take it, the control
                 ' falls back to 0 and &HF3 clears those bits, so the stored byte matches what is
                 ' shown.
-                .ComboBox8.SelectedIndex = (ReadData(125, 4) And 12) \ 4
+                .ComboBox8.SelectedIndex = (ReadData(RDP, 4) And 12) \ 4
             Catch ex As Exception
                 .ComboBox8.SelectedIndex = 0
-                ReadData(125, 4) = ReadData(125, 4) And &HF3
+                ReadData(RDP, 4) = ReadData(RDP, 4) And &HF3
             End Try
 
-            .ComboBox4.SelectedIndex = ReadDataCheckB(125, 8, 9)
-            .ComboBox5.SelectedIndex = ReadDataCheckB(125, 11, 5)
+            .ComboBox4.SelectedIndex = ReadDataCheckB(RDP, 8, 9)
+            .ComboBox5.SelectedIndex = ReadDataCheckB(RDP, 11, 5)
 
             ' Byte 4 of row 125 packs several settings: bits 0-1 are the checkboxes, bits 2-3
             ' ComboBox8, bit 5 ComboBox15 and bit 6 ComboBox7.
-            .CheckBox1.Checked = ReadData(125, 4) And &H2
-            .CheckBox2.Checked = ReadData(125, 4) And &H1
+            .CheckBox1.Checked = ReadData(RDP, 4) And &H2
+            .CheckBox2.Checked = ReadData(RDP, 4) And &H1
             .CheckBox4.Checked = ReadData(126, 9) And &H1
 
             Try
-                .ComboBox7.SelectedIndex = (ReadData(125, 4) And 64) \ 64
+                .ComboBox7.SelectedIndex = (ReadData(RDP, 4) And 64) \ 64
             Catch
                 .ComboBox7.SelectedIndex = 0
-                ReadData(125, 4) = ReadData(125, 4) And &HBF
+                ReadData(RDP, 4) = ReadData(RDP, 4) And &HBF
             End Try
 
             Try
@@ -181,31 +181,31 @@ Def:
                 .ComboBox13.SelectedIndex = 0
             End Try
             Try
-                .ComboBox15.SelectedIndex = (ReadData(125, 4) And 32) \ 32
+                .ComboBox15.SelectedIndex = (ReadData(RDP, 4) And 32) \ 32
             Catch
                 .ComboBox15.SelectedIndex = 0
             End Try
 
             Try
-                .ComboBox10.SelectedIndex = ReadData(125, 6)
+                .ComboBox10.SelectedIndex = ReadData(RDP, 6)
             Catch ex As Exception
                 .ComboBox10.SelectedIndex = 0
-                ReadData(125, 6) = 0
+                ReadData(RDP, 6) = 0
             End Try
             Dim TXFQ As Byte
 
-            TXFQ = ReadData(125, 10)
+            TXFQ = ReadData(RDP, 10)
             ' Values above 15 are stored as 255 and the first list entry, if any, is shown. Otherwise
             ' the entry equal to the stored value + 1 is selected; for example, stored 3 selects
             ' channel "4". If that channel is empty, nothing matches and the selection is left
             ' unchanged.
             If TXFQ > 15 Then
-                ReadData(125, 10) = 255
+                ReadData(RDP, 10) = 255
                 If .ComboBox14.Items.Count > 0 Then .ComboBox14.SelectedIndex = 0
 
             Else
                 For i = 0 To .ComboBox14.Items.Count - 1
-                    If Val(.ComboBox14.Items(i)) = ReadData(125, 10) + 1 Then
+                    If Val(.ComboBox14.Items(i)) = ReadData(RDP, 10) + 1 Then
                         .ComboBox14.SelectedIndex = i
                         Exit For
                     End If

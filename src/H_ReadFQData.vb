@@ -6,16 +6,16 @@ Module H_ReadFQData
 
         End If
 
-        AFRW.PG.Maximum = L2 - L1 + 1 - 48
+        AFRW.PG.Maximum = L2 - L1 + 1 - Pnonuse
         Dim L As Integer
         Dim i As Integer
         Dim J As Integer
 
         ' Only rows 5-72 and 121-130 are read, matching the rows that are written. The progress
         ' maximum is the same 78.
-        For i = 5 To 72
+        For i = RDstartline To 72
             ' For example, row 72 gives address 536, sent as 2 and 24.
-            L = (i - 5) * 8
+            L = (i - RDstartline) * 8
             TX52(1) = L \ 256
             TX52(2) = L Mod 256
             Runss = "52 " & HEXss(TX52(1)) & " " & HEXss(TX52(2)) & " 08"
@@ -32,8 +32,8 @@ Module H_ReadFQData
             AFRW.PG.Value += 1
         Next
 
-        For i = 121 To 130
-            L = (i - 5) * 8
+        For i = 121 To RDstopline
+            L = (i - RDstartline) * 8
             TX52(1) = L \ 256
             TX52(2) = L Mod 256
             Runcode = SCsend1(TX52, 4, RWLatency + 25, RWCycles, 12, "")

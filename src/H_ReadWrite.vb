@@ -84,8 +84,8 @@ Portopen:
 
                 Case False
                     ' Bit 4 of byte 4 in row 125 is cleared before every write.
-                    ReadData(125, 4) = ReadData(125, 4) And &HEF
-                    If WriteData(5, 130) Then
+                    ReadData(RDP, 4) = ReadData(RDP, 4) And &HEF
+                    If WriteData(RDstartline, RDstopline) Then
                         FormMsgBox(ProgName, 2, LangStr(1420), 300, 160)
                         If MIMACLEAR Then
                             With A
@@ -100,11 +100,11 @@ Portopen:
                     '读数据
                 Case True
 
-                    If ReadFQData(5, 130) Then
+                    If ReadFQData(RDstartline, RDstopline) Then
                         Dim i As Integer
                         ' Rows are copied from CopyReadData only after the whole read succeeds, so
                         ' a failed read leaves ReadData untouched. Rows 73-120 are never copied.
-                        For i = 5 To 130
+                        For i = RDstartline To RDstopline
                             If i > 72 And i < 121 Then
 
                             Else

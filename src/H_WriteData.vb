@@ -8,7 +8,7 @@ Module H_WriteData
         WRITEMIMA()
 
         '写数据  
-        AFRW.PG.Maximum = L2 - L1 + 1 - 48
+        AFRW.PG.Maximum = L2 - L1 + 1 - Pnonuse
         L = 0
         If Not SCsend1(TX6, 1, RWLatency, RWCycles, 1, "06") Then
             Runss = "命令失败 " & RRss
@@ -30,7 +30,7 @@ Module H_WriteData
                 Next
 
                 ' The address is (i - 5) * 8. For example, row 121 gives 928, sent as 3 and 160.
-                L = (i - 5) * 8
+                L = (i - RDstartline) * 8
                 BUF(1) = L \ 256
                 BUF(2) = L Mod 256
 

@@ -97,10 +97,10 @@ FF1:
         Dim outFile As IO.StreamWriter
         ' Rows 5 to 130 are formatted first, so the file holds the header plus 126 lines. This
         ' matches the i + 4 mapping used on load.
-        SaveDatachang(5, 130)
+        SaveDatachang(RDstartline, RDstopline)
         outFile = New IO.StreamWriter(FileName)
         outFile.WriteLine(DatFirstName1) : outFile.Flush()
-        For i = 5 To 130
+        For i = RDstartline To RDstopline
             outFile.WriteLine(StrWrite(i)) : outFile.Flush()
         Next
         outFile.Close()
